@@ -62,6 +62,15 @@ Public Class Form1Tests
         Return message
     End Function
 
+    ''' <summary>Trades once as the job says, then asks the same again and expects it refused with nothing changed.</summary>
+    Private Shared Sub AssertTradeThenRefusal(button As Button, answer As String, traded As String(), refusal As String)
+        Dim game = CType(button.FindForm(), Form1)
+        Assert.Null(Trade(button, answer))
+        Assert.Equal(traded, Labels(game))
+        Assert.Equal(refusal, Trade(button, answer))
+        Assert.Equal(traded, Labels(game))
+    End Sub
+
     <Fact>
     Public Sub StartGivesTheDefaultForm1AsMainWindow()
         Dim main = New GameApplication().CreateMainForm()
@@ -76,22 +85,14 @@ Public Class Form1Tests
         Using game = NewGame()
             Tick(game.Timer1, 20)
             Assert.Null(Trade(game.sellworker, "20"))
-            Assert.Null(Trade(game.buyqueen, "2"))
-            Dim bought = {"You have $0", "You have 0 hive(s)", "You have 3 queen(s)", "You have 0 worker(s)"}
-            Assert.Equal(bought, Labels(game))
-            Assert.Equal("Not enough money", Trade(game.buyqueen, "1"))
-            Assert.Equal(bought, Labels(game))
+            AssertTradeThenRefusal(game.buyqueen, "2", {"You have $0", "You have 0 hive(s)", "You have 3 queen(s)", "You have 0 worker(s)"}, "Not enough money")
         End Using
     End Sub
 
     <Fact>
     Public Sub SellQueensPaysFiveEachOrIsRefused()
         Using game = NewGame()
-            Assert.Null(Trade(game.sellqueen, "1"))
-            Dim sold = {"You have $5", "You have 0 hive(s)", "You have 0 queen(s)", "You have 0 worker(s)"}
-            Assert.Equal(sold, Labels(game))
-            Assert.Equal("Not enough queens", Trade(game.sellqueen, "1"))
-            Assert.Equal(sold, Labels(game))
+            AssertTradeThenRefusal(game.sellqueen, "1", {"You have $5", "You have 0 hive(s)", "You have 0 queen(s)", "You have 0 worker(s)"}, "Not enough queens")
         End Using
     End Sub
 
@@ -99,11 +100,7 @@ Public Class Form1Tests
     Public Sub SellWorkersPaysOneEachOrIsRefused()
         Using game = NewGame()
             Tick(game.Timer1, 3)
-            Assert.Null(Trade(game.sellworker, "2"))
-            Dim sold = {"You have $2", "You have 0 hive(s)", "You have 1 queen(s)", "You have 1 worker(s)"}
-            Assert.Equal(sold, Labels(game))
-            Assert.Equal("Not enough workers", Trade(game.sellworker, "2"))
-            Assert.Equal(sold, Labels(game))
+            AssertTradeThenRefusal(game.sellworker, "2", {"You have $2", "You have 0 hive(s)", "You have 1 queen(s)", "You have 1 worker(s)"}, "Not enough workers")
         End Using
     End Sub
 
@@ -112,11 +109,7 @@ Public Class Form1Tests
         Using game = NewGame()
             Tick(game.Timer1, 1000)
             Tick(game.Timer2)
-            Assert.Null(Trade(game.sellhive, "1"))
-            Dim sold = {"You have $20", "You have 0 hive(s)", "You have 1 queen(s)", "You have 1000 worker(s)"}
-            Assert.Equal(sold, Labels(game))
-            Assert.Equal("Not enough hives", Trade(game.sellhive, "1"))
-            Assert.Equal(sold, Labels(game))
+            AssertTradeThenRefusal(game.sellhive, "1", {"You have $20", "You have 0 hive(s)", "You have 1 queen(s)", "You have 1000 worker(s)"}, "Not enough hives")
         End Using
     End Sub
 
