@@ -16,8 +16,8 @@ Public Class Form1
     End Sub
     Private Sub buyqueen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buyqueen.Click
         num = InputBox("How many? $10 ea.")
-        ' Empty (Cancel) or non-numeric input becomes 0, so the trade changes nothing.
-        If IsNumeric(num) = False Then
+        ' Empty (Cancel), non-numeric, negative or fractional input becomes 0, so the trade changes nothing.
+        If IsNumeric(num) = False OrElse num < 0 OrElse num <> Int(num) Then
             num = 0
         End If
         If money >= 10 * num Then
@@ -39,7 +39,7 @@ Public Class Form1
 
     Private Sub sellworker_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sellworker.Click
         num = InputBox("How many? $1 ea.")
-        If IsNumeric(num) = False Then
+        If IsNumeric(num) = False OrElse num < 0 OrElse num <> Int(num) Then
             num = 0
         End If
         If workers >= num Then
@@ -54,7 +54,7 @@ Public Class Form1
     
     Private Sub sellqueen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sellqueen.Click
         num = InputBox("How many? $5 ea.")
-        If IsNumeric(num) = False Then
+        If IsNumeric(num) = False OrElse num < 0 OrElse num <> Int(num) Then
             num = 0
         End If
         If queens >= num Then
@@ -83,7 +83,7 @@ Public Class Form1
 
     Private Sub sellhive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sellhive.Click
         num = InputBox("How many? $20 ea.")
-        If IsNumeric(num) = False Then
+        If IsNumeric(num) = False OrElse num < 0 OrElse num <> Int(num) Then
             num = 0
         End If
         If hives >= num Then

@@ -138,11 +138,11 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub EmptyOrNonNumericAnswerTradesNothing()
+    Public Sub EmptyNonNumericNegativeOrFractionalAnswerTradesNothing()
         Using game = NewGame()
             Dim before = Labels(game)
             For Each button In {game.buyqueen, game.sellqueen, game.sellworker, game.sellhive}
-                For Each answer In {"", "many"}
+                For Each answer In {"", "many", "-1", "0.5"}
                     Assert.Null(Trade(button, answer))
                 Next
             Next
